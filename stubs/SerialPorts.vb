@@ -24,18 +24,19 @@ Namespace My
     Friend Class ReceivingPorts
         Inherits Microsoft.VisualBasic.Devices.Ports
 
+        Private Shared ReadOnly raise As MethodInfo = GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {GetType(SerialDataReceivedEventArgs)}, Nothing)
+
         Public Shadows Function OpenSerialPort(portName As String) As SerialPort
             Dim port As SerialPort = MyBase.OpenSerialPort(portName)
-            Dim raise As MethodInfo = GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {GetType(SerialDataReceivedEventArgs)}, Nothing)
             If raise IsNot Nothing Then
-                Dim reader As New Thread(Sub() RaiseWhileOpen(port, raise))
+                Dim reader As New Thread(Sub() RaiseWhileOpen(port))
                 reader.IsBackground = True
                 reader.Start()
             End If
             Return port
         End Function
 
-        Private Sub RaiseWhileOpen(port As SerialPort, raise As MethodInfo)
+        Private Sub RaiseWhileOpen(port As SerialPort)
             Dim args As Object = Activator.CreateInstance(GetType(SerialDataReceivedEventArgs), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {SerialData.Chars}, Nothing)
             Try
                 While port.IsOpen
