@@ -70,6 +70,8 @@ Public Class Main
 
             Catch ex As System.TimeoutException
                 Dim strError As String = "Error: Serial Port read timed out."
+            Catch ex As Exception
+                Dim strError As String = "Error: Serial Port could not be opened."
             End Try
         End If
     End Sub

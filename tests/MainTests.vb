@@ -62,6 +62,10 @@ Public Class MainTests
 
     <Fact>
     Public Sub ConnectOpensAt115200AndDisconnectCloses()
+        CType(Control("ComboBoxPorts"), ComboBox).SelectedIndex = -1
+        Click("ButtonConnect")
+        Assert.Equal("Connect", Control("ButtonConnect").Text)
+
         Connect()
         Dim port As SerialPort = OpenPort()
         Assert.Equal("Disconnect", Control("ButtonConnect").Text)
