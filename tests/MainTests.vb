@@ -105,6 +105,7 @@ Public Class MainTests
         Assert.EndsWith(";echo -e ""\n\n\n\n\n\n\n\n\nInstallation complete.  Please navigate to http://chip.local"";", lines(2))
         Dim stamp As Date = Date.ParseExact(lines(2).Split({";date "}, StringSplitOptions.None)(1).Split(";"c)(0), "MMddHHmmyyyy.ss", Nothing)
         Assert.InRange(stamp, before, after)
+        Assert.EndsWith("chip.local"";" & vbLf, WaitFor(Function() Control("TextBoxReceive").Text, "chip.local"";" & vbLf))
     End Sub
 
     <Fact>
