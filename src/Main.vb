@@ -43,7 +43,7 @@ Public Class Main
         ' If these threads are different, it returns true.
         If Me.TextBoxReceive.InvokeRequired Then
             Dim d As New SetTextCallback(AddressOf SetText)
-            Me.Invoke(d, New Object() {[text]})
+            Me.BeginInvoke(d, New Object() {[text]})
         Else
             Me.TextBoxReceive.AppendText([text])
         End If
