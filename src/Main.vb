@@ -112,8 +112,6 @@ Public Class Main
   
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If connected = True Then
-            Dim length As Integer = 0
-
             Console.WriteLine("finished writing file to chip")
         End If
     End Sub
